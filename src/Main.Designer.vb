@@ -1,0 +1,52 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RemainingScreenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents WebsiteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ColumnHeader9 As ColumnHeader
+    Friend WithEvents MoveUpToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MoveDownToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DuplicateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Button4 As Button
+    Friend WithEvents EditWindowToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mastertimer As Timer
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents Button7 As Button
+    Friend WithEvents Button8 As Button
+    Friend WithEvents ImageList1 As ImageList
+    Friend WithEvents TableLayoutPanel4 As TableLayoutPanel
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents ViewToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FullScreenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents TableLayoutPanel5 As TableLayoutPanel
+    Friend WithEvents DefineAsNextLineToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents SaveFileDialog1 As SaveFileDialog
+    Friend WithEvents OpenFileDialog2 As OpenFileDialog
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents FadeInToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents FadeOutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents VolumeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem8 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem9 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem10 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem11 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem12 As ToolStripMenuItem
+    Friend WithEvents SToolStripMenuItem13 As ToolStripMenuItem
+End Class
