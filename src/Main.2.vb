@@ -107,7 +107,7 @@ Partial Public Class Main
 
             If name = "" Then
                 ' add file name
-                Dim trackname As String = Mid(newfile, InStrRev(newfile, "\") + 1)
+                Dim trackname As String = Mid(newfile, InStrRev(newfile, Path.DirectorySeparatorChar) + 1)
 
                 If trackname.Contains(".") Then
                     ' Only the part after the last dot is dropped, so "Intro.v2.mp3" becomes
@@ -361,7 +361,7 @@ Partial Public Class Main
                 TrackBar2.Maximum = (playedline.SubItems(4).Tag(0) - playedline.SubItems(3).Tag(0)) * 10
 
                 ' update the trackbar position
-                TrackBar2.Value = Math.Min((AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - playedline.SubItems(3).Tag(0)) * 10, TrackBar2.Maximum) ' update value based on the time
+                TrackBar2.Value = Math.Max(Math.Min((AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - playedline.SubItems(3).Tag(0)) * 10, TrackBar2.Maximum), TrackBar2.Minimum) ' update value based on the time
 
                 ' Clips over 60 s get a tick every 10 s, shorter ones a tick every second.
                 TrackBar2.TickFrequency = IIf(TrackBar2.Maximum > 600, 100, 10)
@@ -478,12 +478,12 @@ Partial Public Class Main
                 End If
 
                 ' update estimated end time based on the media duration
-                If AxWindowsMediaPlayer1.URL <> "" Then Label1.Text = secondstohms(-AxWindowsMediaPlayer1.currentMedia.duration - AxWindowsMediaPlayer1.Ctlcontrols.currentPosition, My.Settings.thousandthssec)
+                If AxWindowsMediaPlayer1.URL <> "" Then Label1.Text = secondstohms(-(AxWindowsMediaPlayer1.currentMedia.duration - AxWindowsMediaPlayer1.Ctlcontrols.currentPosition), My.Settings.thousandthssec)
 
                 ' update the trackbar min / max values if changed during eddit
                 TrackBar2.Maximum = (playedline.SubItems(4).Tag(0) - playedline.SubItems(3).Tag(0)) * 10
                 ' update the trackbar position
-                TrackBar2.Value = Math.Min((AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - playedline.SubItems(3).Tag(0)) * 10, TrackBar2.Maximum) ' update value based on the time
+                TrackBar2.Value = Math.Max(Math.Min((AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - playedline.SubItems(3).Tag(0)) * 10, TrackBar2.Maximum), TrackBar2.Minimum) ' update value based on the time
 
                 TrackBar2.TickFrequency = IIf(TrackBar2.Maximum > 600, 100, 10)
             End If

@@ -142,7 +142,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub PlaylistModeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PlaylistModeToolStripMenuItem.Click
-        My.Settings.playlistmode = Me.PlaylistToolStripMenuItem.Checked
+        My.Settings.playlistmode = Me.PlaylistModeToolStripMenuItem.Checked
     End Sub
 
     Private Sub PlaylistModeIfPauseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PlaylistModeIfPauseToolStripMenuItem.Click
@@ -158,7 +158,19 @@ Partial Public Class Main
     End Sub
 
     Private Sub WebsiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WebsiteToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("https://www.vendor.example")
+        openinbrowser("https://www.vendor.example")
+    End Sub
+
+    ''' <summary>
+    ''' Mono on Linux cannot open a URL through Process.Start alone, so there the browser is reached
+    ''' through xdg-open.
+    ''' </summary>
+    Private Sub openinbrowser(url As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", url)
+        Else
+            System.Diagnostics.Process.Start(url)
+        End If
     End Sub
 
     Private Sub CheckForUpdatesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
@@ -171,7 +183,7 @@ Partial Public Class Main
             If texte <> My.Settings.version Then
                 ' Style 68 is Yes/No with the information icon, and 6 is the Yes answer.
                 If (MsgBox("There's a new version published : " + texte + ". Your version is : " + My.Settings.version + "." + vbCrLf + "Would you like to download it ?", 68) = 6) Then
-                    System.Diagnostics.Process.Start("https://projects.vendor.example/deprecated/AAP/AdvancedAudioPlayer.zip")
+                    openinbrowser("https://projects.vendor.example/deprecated/AAP/AdvancedAudioPlayer.zip")
                 End If
             Else
                 MsgBox("AdvancecAudioPlayer is up to date.", 64) 'if already up to date
