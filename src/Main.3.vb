@@ -379,6 +379,11 @@ Partial Public Class Main
         Dim newitem As ListViewItem = Nothing
         For Each line As ListViewItem In ListView1.SelectedItems
             newitem = line.Clone
+            ' Mono's Clone leaves the cells' tags behind and copies the selection, unlike .NET's.
+            For i = 1 To line.SubItems.Count - 1
+                newitem.SubItems(i).Tag = line.SubItems(i).Tag
+            Next
+            newitem.Selected = False
             ' The clone goes right after its original, so the Insert index is taken from the
             ' original's current position.
             If line.Index < ListView1.Items.Count - 1 Then 'if in the middle of the pack, put it in suite
@@ -450,6 +455,9 @@ Partial Public Class Main
     End Sub
 
     Public Sub actualizegroups()
+        ' Mono lays the list out after each row's group change, while the other rows still point
+        ' at the cleared groups, and fails; the update block lays it out once at the end.
+        ListView1.BeginUpdate()
         ListView1.Groups.Clear()
         Dim curgroup As ListViewGroup = Nothing
 
@@ -465,6 +473,7 @@ Partial Public Class Main
             End If
             item.Group = curgroup
         Next
+        ListView1.EndUpdate()
     End Sub
 
     Public Sub actualizeindices()

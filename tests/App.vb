@@ -8,6 +8,15 @@ Imports WMPLib
 ''' Starts the program as its users do (its entry point, on a thread of its own) and reaches its
 ''' main window on that thread; answers the modal windows a step opens; writes WAV clips.
 ''' </summary>
+<CollectionDefinition("program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramCollection), IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Finish()
+    End Sub
+End Class
+
 Module App
     Public form As Main
     Public ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "aaptests-" & Process.GetCurrentProcess().Id)
@@ -20,15 +29,32 @@ Module App
     Private program As Thread
     Private ReadOnly starts As New Concurrent.BlockingCollection(Of Boolean)
 
+    ' Closes the program at the end while the display is up: Mono fails finalizing menu text boxes after it.
+    Public Sub Finish()
+        Start(restart:=True, finish:=True)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        starts.CompleteAdding()
+        program.Join()
+    End Sub
+
     ' Starts the program unless it is running; restart closes it first.
-    Public Sub Start(Optional restart As Boolean = False)
+    Public Sub Start(Optional restart As Boolean = False, Optional finish As Boolean = False)
         If restart AndAlso form IsNot Nothing AndAlso Not form.IsDisposed Then
             Run(Sub()
+                    For Each menu As ToolStripMenuItem In form.MenuStrip1.Items
+                        menu.HideDropDown()
+                    Next
+                    For Each window In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot form).ToList
+                        window.Close()
+                    Next
                     form.AxWindowsMediaPlayer1.Ctlcontrols.stop()
+                    form.ToolStripTextBox1.Dispose()
                     form.Close()
                 End Sub, {"No"})
         End If
-        If form IsNot Nothing AndAlso Not form.IsDisposed Then Exit Sub
+        If finish OrElse (form IsNot Nothing AndAlso Not form.IsDisposed) Then Exit Sub
+        Directory.CreateDirectory(folder)
         If program Is Nothing Then
             program = New Thread(Sub()
                                      For Each go In starts.GetConsumingEnumerable()
@@ -64,8 +90,9 @@ Module App
            End Sub)
     End Sub
 
+    ' Runs action on the program's thread (Mono's Invoke sometimes runs it on the caller's).
     Public Sub Ui(action As Action)
-        form.Invoke(action)
+        If Thread.CurrentThread Is program Then action() Else form.EndInvoke(form.BeginInvoke(action))
     End Sub
 
     Public Function Row(index As Integer) As ListViewItem
@@ -95,7 +122,7 @@ Module App
     End Function
 
     ' Raises a control's event the way Windows Forms does, through its protected On... method.
-    Public Sub Raise(target As Control, method As String, Optional e As EventArgs = Nothing)
+    Public Sub Raise(target As Object, method As String, Optional e As EventArgs = Nothing)
         target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
     End Sub
 

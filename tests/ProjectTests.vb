@@ -2,6 +2,7 @@ Imports System.IO
 Imports AdvancedAudioPlayer
 
 ' Jobs 1-7: start, import, remove, save, open, new, closing.
+<Collection("program")>
 Public Class ProjectTests
     Private Const title As String = "Advanced Audio Player - "
 
@@ -13,6 +14,7 @@ Public Class ProjectTests
         Settings.playlistmode = True : Settings.fontsize = 14 : Settings.autoopenlastproject = True
         Start(restart:=True)
         Ui(Sub()
+
                Assert.Same(form, Global.AdvancedAudioPlayer.My.MyProject.Forms.Main)
                Assert.True(form.PlaylistModeToolStripMenuItem.Checked)
                Assert.True(form.ReopenLastProjectToolStripMenuItem.Checked)
