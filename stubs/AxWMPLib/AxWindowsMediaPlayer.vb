@@ -86,9 +86,20 @@ Namespace AxWMPLib
         Public Property enableContextMenu As Boolean = True
         Public ReadOnly settings As New PlayerSettings
         Public ReadOnly Ctlcontrols As PlayerControls
-        Public Property currentMedia As New PlayerMedia(0)
-        Public Property playState As WMPLib.WMPPlayState = WMPLib.WMPPlayState.wmppsUndefined
+        Public ReadOnly Property currentMedia As PlayerMedia
+            Get
+                Return media
+            End Get
+        End Property
 
+        Public ReadOnly Property playState As WMPLib.WMPPlayState
+            Get
+                Return state
+            End Get
+        End Property
+
+        Private media As New PlayerMedia(0)
+        Private state As WMPLib.WMPPlayState = WMPLib.WMPPlayState.wmppsUndefined
         Private mediaurl As String = ""
         Private positionatstart As Double
         Private ReadOnly clock As New Stopwatch
@@ -121,8 +132,9 @@ Namespace AxWMPLib
                         length = file.Properties.Duration.TotalSeconds
                     End Using
                 Catch ex As Exception
+                    ' A file TagLib cannot read has no length, as the player gives none for it.
                 End Try
-                currentMedia = New PlayerMedia(length)
+                media = New PlayerMedia(length)
                 changestate(WMPLib.WMPPlayState.wmppsTransitioning)
                 readypending = True
             End Set
@@ -163,8 +175,8 @@ Namespace AxWMPLib
         End Sub
 
         Private Sub changestate(newstate As WMPLib.WMPPlayState)
-            If playState <> newstate Then
-                playState = newstate
+            If state <> newstate Then
+                state = newstate
                 RaiseEvent PlayStateChange(Me, New _WMPOCXEvents_PlayStateChangeEvent(newstate))
             End If
         End Sub
