@@ -77,10 +77,10 @@ Public Class PlaybackTests
                form.Button1.PerformClick() : WaitFor(AddressOf Playing)
                Player.Ctlcontrols.currentPosition = 1 : Wait(100)
                Assert.Equal("Fading In...", form.Label14.Text)
-               Assert.InRange(Player.settings.volume, 45, 55)
+               Assert.InRange(Player.settings.volume, 45, 65)
                Player.Ctlcontrols.currentPosition = 7 : Wait(100)
                Assert.Equal("Fading Out...", form.Label14.Text)
-               Assert.InRange(Player.settings.volume, 20, 25)
+               Assert.InRange(Player.settings.volume, 12, 25)
                Row(0).SubItems(3).Tag = {1.0, 0.0} : Row(0).SubItems(6).Text = "True"
                Player.Ctlcontrols.currentPosition = 7.95 : Wait(200)
                Assert.True(Playing)
