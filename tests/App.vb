@@ -4,10 +4,7 @@ Imports System.Threading
 Imports AdvancedAudioPlayer
 Imports WMPLib
 
-''' <summary>
-''' Starts the program as its users do (its entry point, on a thread of its own) and reaches its
-''' main window on that thread; answers the modal windows a step opens; writes WAV clips.
-''' </summary>
+' The tests share the program, which closes after the last one.
 <CollectionDefinition("program")>
 Public Class ProgramCollection
     Implements ICollectionFixture(Of ProgramCollection), IDisposable
@@ -17,6 +14,10 @@ Public Class ProgramCollection
     End Sub
 End Class
 
+''' <summary>
+''' Starts the program as its users do (its entry point, on a thread of its own) and reaches its
+''' main window on that thread; answers the modal windows a step opens; writes WAV clips.
+''' </summary>
 Module App
     Public form As Main
     Public ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "aaptests-" & Process.GetCurrentProcess().Id)
@@ -35,7 +36,8 @@ Module App
         GC.Collect()
         GC.WaitForPendingFinalizers()
         starts.CompleteAdding()
-        program.Join()
+        program?.Join()
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
     End Sub
 
     ' Starts the program unless it is running; restart closes it first.
