@@ -1,1 +1,0 @@
-cd /work/main/tests && dotnet build 2>&1 | grep -E " error |rror\(s\)" | sed 's/\[.*//' | sort -u; cd bin/Debug/net48 && MONO_IOMAP=all timeout 600 xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe AdvancedAudioPlayer.Tests.dll -parallel none "$@" 2>&1 | grep -v "at System.Reflection\|wrapper managed-to-native"
