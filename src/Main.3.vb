@@ -378,12 +378,12 @@ Partial Public Class Main
         'Duplicate line, duh
         Dim newitem As ListViewItem = Nothing
         For Each line As ListViewItem In ListView1.SelectedItems
-            newitem = line.Clone
-            ' Mono's Clone leaves the cells' tags behind and copies the selection, unlike .NET's.
+            ' Not line.Clone: Mono's clone keeps the original row as its cells' owner, so they are
+            ' drawn on that row. The copy shares the original's tags, as .NET's Clone does.
+            newitem = New ListViewItem(line.Text, line.ImageIndex) With {.Tag = line.Tag}
             For i = 1 To line.SubItems.Count - 1
-                newitem.SubItems(i).Tag = line.SubItems(i).Tag
+                newitem.SubItems.Add(line.SubItems(i).Text).Tag = line.SubItems(i).Tag
             Next
-            newitem.Selected = False
             ' The clone goes right after its original, so the Insert index is taken from the
             ' original's current position.
             If line.Index < ListView1.Items.Count - 1 Then 'if in the middle of the pack, put it in suite

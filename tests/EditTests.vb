@@ -102,6 +102,7 @@ Public Class EditTests
                Assert.Equal({"c0", "c2", "c2", "c1"}, Names())
                Assert.Equal({2}, selected())
                Assert.Equal(Describe(1).Substring(10), Describe(2).Substring(10))
+               Assert.Equal(Row(2).Bounds.Y, Row(2).SubItems(1).Bounds.Y)
                Assert.Equal({"1", "2", "3", "4"}, form.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
            End Sub)
     End Sub

@@ -11,6 +11,8 @@ Public Class HelpTests
         Process.Start("chmod", "+x " & Path.Combine(folder, "xdg-open")).WaitForExit()
         Environment.SetEnvironmentVariable("PATH", folder & ":" & Environment.GetEnvironmentVariable("PATH"))
         Ui(Sub()
+               ' Mono saves a setting left at its default as an empty value; reloaded, title and version stay.
+               Settings("mainwindowtitle") = "" : Settings("version") = "" : Settings.Save() : Settings.Reload()
                Assert.Contains("Advanced Audio Player" & vbCrLf & "Version 1.0", Answer(Sub() form.AboutToolStripMenuItem.PerformClick(), "OK")(0))
                form.WebsiteToolStripMenuItem.PerformClick()
                WaitFor(Function() File.Exists(opened))
@@ -29,7 +31,7 @@ Public Class HelpTests
         Try
             Ui(Sub()
                    Assert.Equal("There's a new version published : 1.1. Your version is : 1.0." & vbCrLf & "Would you like to download it ?", check("No"))
-                   Settings.version = "1.1"
+                   Settings("version") = "1.1"
                    Assert.Equal("AdvancecAudioPlayer is up to date.", check("OK"))
                End Sub)
         Finally

@@ -185,28 +185,22 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("Advanced Audio Player")>  _
-        Public Property mainwindowtitle() As String
+        Public ReadOnly Property mainwindowtitle() As String
             Get
                 Return CType(Me("mainwindowtitle"),String)
             End Get
-            Set
-                Me("mainwindowtitle") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("1.0")>  _
-        Public Property version() As String
+        Public ReadOnly Property version() As String
             Get
                 Return CType(Me("version"),String)
             End Get
-            Set
-                Me("version") = value
-            End Set
         End Property
     End Class
 End Namespace
