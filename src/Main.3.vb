@@ -201,7 +201,7 @@ Partial Public Class Main
 #Region "Video/Audio settings menu"
     Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBar1.Scroll
         'Display of the volume chosen with the scroll bar, in dB
-        Label4.Text = (20 * Math.Floor(100 * Math.Log(TrackBar1.Value / 100)) / 100) & " dB"
+        Label4.Text = (20 * Math.Floor(100 * Math.Log10(TrackBar1.Value / 100)) / 100) & " dB"
     End Sub
 
     Private Sub FullScreenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FullScreenToolStripMenuItem.Click

@@ -185,7 +185,7 @@ Public Class PlaybackTests
         Ui(Sub()
                form.TrackBar1.Value = 50
                Raise(form.TrackBar1, "OnScroll")
-               Assert.Matches("^-[0-9.]+ dB$", form.Label4.Text)
+               Assert.Equal((-6.2).ToString & " dB", form.Label4.Text)
                form.Button1.PerformClick() : WaitFor(AddressOf Playing) : Wait(100)
                Assert.Equal(50, Player.settings.volume)
                Raise(form.Label2, "OnMouseEnter")
