@@ -21,8 +21,10 @@ Partial Public Class Main
 
                 findin = File.ReadAllText(filename)  ' load ini file in string
 
-                ' InStr is 1-based and returns 0 when the name is not found.
-                Dim postmark As Integer = InStr(findin, parameter)  ' find parameter in string
+                ' InStr is 1-based and returns 0 when the name is not found. The name only counts
+                ' at the start of a line and followed by "=", as readparameters reads it; the line
+                ' break put in front of both texts keeps the position the same as in findin.
+                Dim postmark As Integer = InStr(vbCrLf & findin, vbCrLf & parameter & "=")  ' find parameter in string
 
                 If postmark = 0 Then
                     ' The leading line break puts the new parameter on its own line.
@@ -460,7 +462,11 @@ Partial Public Class Main
                 ' The black band covers (1 - gain) of the height, so the white part shows the
                 ' current gain. For example, height 100 and gain 0.25 give 75 black pixels.
                 gr.FillRectangle(bs, 0, 0, bmpp.Width, CSng(bmpp.Height * (1 - applyfade)))
+                gr.Dispose() : bs.Dispose() : bs2.Dispose()
+                ' The picture it replaces is released once the new one is shown.
+                Dim oldbmpp As Image = PictureBox1.Image
                 PictureBox1.Image = bmpp
+                If oldbmpp IsNot Nothing Then oldbmpp.Dispose()
 
                 ' The player volume scale is 0 to 100, so the gain factor is multiplied by 100.
                 AxWindowsMediaPlayer1.settings.volume = 100 * applyfade 'finally set the volume required

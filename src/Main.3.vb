@@ -567,6 +567,8 @@ Partial Public Class Main
         'Create a new file, by clearing and applying default filepath
         ListView1.Items.Clear()
         ListView1.Groups.Clear()
+        ' The next line belonged to the cleared list, so the next advance starts at the first row.
+        nextline = Nothing
         ' Resetting to the default path makes Save go through Save As and makes closing save to
         ' the temp file.
         filepath = defaultfilepath

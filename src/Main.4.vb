@@ -74,6 +74,8 @@ Partial Public Class Main
 
         ListView1.Items.Clear()
         ListView1.Groups.Clear()
+        ' The next line belonged to the cleared list, so the next advance starts at the first row.
+        nextline = Nothing
         Dim cue(,) As Object
         ' filecount read as 0 makes the loop run zero times and leaves an empty list.
         For i = 0 To CInt(readparameters("filecount", filename, "")) - 1

@@ -11,10 +11,10 @@ Public Class remaining
     Private Sub remaining_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Up Then
             sizetext += 2
-            Label1.Font = New System.Drawing.Font("sans serif", sizetext)
+            Label1.Font = New System.Drawing.Font(Label1.Font.FontFamily, sizetext, Label1.Font.Style, Label1.Font.Unit)
         ElseIf e.KeyCode = Keys.Down AndAlso sizetext > 2 Then
             sizetext -= 2
-            Label1.Font = New System.Drawing.Font("sans serif", sizetext)
+            Label1.Font = New System.Drawing.Font(Label1.Font.FontFamily, sizetext, Label1.Font.Style, Label1.Font.Unit)
         End If
     End Sub
 

@@ -41,6 +41,12 @@ Public Class videoexplorer
         End If
     End Sub
 
+    Private Sub AxWindowsMediaPlayer1_MediaError(sender As Object, e As AxWMPLib._WMPOCXEvents_MediaErrorEvent) Handles AxWindowsMediaPlayer1.MediaError
+        ' A file that cannot be played never reaches Playing. It is taken as played with no length,
+        ' so the queue goes on to the next file.
+        AxWindowsMediaPlayer1_PlayStateChange(sender, New AxWMPLib._WMPOCXEvents_PlayStateChangeEvent(3))
+    End Sub
+
     Private Sub delayplay_Tick(sender As Object, e As EventArgs) Handles delayplay.Tick
         delayplay.Enabled = False
         AxWindowsMediaPlayer1.Ctlcontrols.play()

@@ -28,16 +28,16 @@ Public Class ProjectTests
     <Fact>
     Public Sub ImportClipsNamesThemAndFindsTheirLengths()
         Fresh()
-        Wav("two", 2) : Wav("three", 3)
+        Wav("two", 2) : Wav("three", 3) : File.WriteAllText(Path.Combine(folder, "bad.wav"), "x")
         Ui(Sub()
                form.OpenFileDialog1.InitialDirectory = folder
-               Answer(Sub() form.ImportClipsToolStripMenuItem.PerformClick(), """two.wav"" ""three.wav""")
-               Assert.Equal({"two", "three"}, Names())
+               Answer(Sub() form.ImportClipsToolStripMenuItem.PerformClick(), """two.wav"" ""bad.wav"" ""three.wav""")
+               Assert.Equal({"two", "bad", "three"}, Names())
                Assert.True(Row(0).Selected AndAlso Row(1).Selected)
                WaitFor(Function() Not form.videoexplorerinprogress)
                Assert.Equal({"00:00:02:000", "00:00:02:000"}, {Row(0).SubItems(2).Text, Row(0).SubItems(4).Text})
-               Assert.Equal({"00:00:03:000", "00:00:03:000"}, {Row(1).SubItems(2).Text, Row(1).SubItems(4).Text})
-               Assert.Equal(3.0, Row(1).SubItems(4).Tag(0), 3)
+               Assert.Equal({"00:00:03:000", "00:00:03:000"}, {Row(2).SubItems(2).Text, Row(2).SubItems(4).Text})
+               Assert.Equal(3.0, Row(2).SubItems(4).Tag(0), 3)
            End Sub)
     End Sub
 
@@ -86,12 +86,16 @@ Public Class ProjectTests
 
     <Fact>
     Public Sub NewEmptiesTheListAndUntitlesIt()
-        Fresh(1)
+        Fresh(1, 1)
         Ui(Sub()
+               form.nextfile()
                form.savetofile(Path.Combine(folder, "old.aap"))
                form.NewToolStripMenuItem.PerformClick()
                Assert.Equal(0, form.ListView1.Items.Count)
                Assert.Equal(title & "Untitled.aap", form.Text)
+               form.addfile(Wav("fresh", 1), Nothing)
+               form.nextfile()
+               Assert.EndsWith("fresh.wav", Player.URL)
                Answer(Sub() form.SaveToolStripMenuItem.PerformClick(), "Cancel")
            End Sub)
     End Sub

@@ -1,6 +1,7 @@
 ' Stand-in for the Windows Media Player ActiveX control (COM and a renderer, neither of which is
 ' here). It plays nothing aloud: it reads each file's length with TagLibSharp, keeps a position
-' that moves with real time while playing, and raises the state changes the player raises.
+' that moves with real time while playing, raises the state changes the player raises, and
+' raises MediaError for a file it cannot read.
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
@@ -26,6 +27,16 @@ Namespace AxWMPLib
     End Class
 
     Public Delegate Sub _WMPOCXEvents_PlayStateChangeEventHandler(sender As Object, e As _WMPOCXEvents_PlayStateChangeEvent)
+
+    Public Class _WMPOCXEvents_MediaErrorEvent
+        Public pMediaObject As Object
+
+        Public Sub New(pMediaObject As Object)
+            Me.pMediaObject = pMediaObject
+        End Sub
+    End Class
+
+    Public Delegate Sub _WMPOCXEvents_MediaErrorEventHandler(sender As Object, e As _WMPOCXEvents_MediaErrorEvent)
 
     Public Class PlayerSettings
         Public Property volume As Integer = 100
@@ -80,6 +91,7 @@ Namespace AxWMPLib
         Implements ISupportInitialize
 
         Public Event PlayStateChange As _WMPOCXEvents_PlayStateChangeEventHandler
+        Public Event MediaError As _WMPOCXEvents_MediaErrorEventHandler
 
         Public Property OcxState As AxHost.State
         Public Property uiMode As String = "full"
@@ -105,6 +117,7 @@ Namespace AxWMPLib
         Private ReadOnly clock As New Stopwatch
         Private playasked As Boolean
         Private readypending As Boolean
+        Private openfailed As Boolean
         Private WithEvents ticker As New Timer With {.Interval = 20, .Enabled = True}
 
         Public Sub New()
@@ -126,13 +139,16 @@ Namespace AxWMPLib
                 clock.Reset()
                 positionatstart = 0
                 playasked = False
+                openfailed = False
                 Dim length As Double = 0
                 Try
                     Using file = TagLib.File.Create(value)
                         length = file.Properties.Duration.TotalSeconds
                     End Using
                 Catch ex As Exception
-                    ' A file TagLib cannot read has no length, as the player gives none for it.
+                    ' A file TagLib cannot read is one the player cannot open: it has no length,
+                    ' raises MediaError once ready and never plays.
+                    openfailed = True
                 End Try
                 media = New PlayerMedia(length)
                 changestate(WMPLib.WMPPlayState.wmppsTransitioning)
@@ -153,7 +169,7 @@ Namespace AxWMPLib
         Friend Sub play()
             If readypending Then
                 playasked = True
-            ElseIf mediaurl <> "" Then
+            ElseIf mediaurl <> "" AndAlso Not openfailed Then
                 clock.Start()
                 changestate(WMPLib.WMPPlayState.wmppsPlaying)
             End If
@@ -190,7 +206,11 @@ Namespace AxWMPLib
             If readypending Then
                 readypending = False
                 changestate(WMPLib.WMPPlayState.wmppsReady)
-                If (settings.autoStart Or playasked) AndAlso playState = WMPLib.WMPPlayState.wmppsReady Then play()
+                If openfailed Then
+                    RaiseEvent MediaError(Me, New _WMPOCXEvents_MediaErrorEvent(currentMedia))
+                ElseIf (settings.autoStart Or playasked) AndAlso playState = WMPLib.WMPPlayState.wmppsReady Then
+                    play()
+                End If
             ElseIf playState = WMPLib.WMPPlayState.wmppsPlaying AndAlso position >= currentMedia.duration Then
                 clock.Reset()
                 positionatstart = 0
