@@ -167,7 +167,7 @@ Module App
                         If dialog IsNot Nothing Then
                             known.Add(dialog)
                             Dim reply As String = If(seen.Count < replies.Length, replies(seen.Count), "Cancel")
-                            dialog.Invoke(Sub() seen.Add(Reply_to(dialog, reply)))
+                            Ui(Sub() seen.Add(Reply_to(dialog, reply)))
                         End If
                     Catch ex As InvalidOperationException
                     End Try
