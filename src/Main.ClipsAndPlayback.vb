@@ -31,26 +31,26 @@ Partial Public Class Main
                     File.AppendAllText(filename, vbCrLf + parameter & "=" & value)
                 Else ' parameter found
 
-                    Dim textsnd, Textpre As String  ' cut string in 3 parts : text before existing parameter, existing parameter, text after existing parameter
+                    Dim textafter, textbefore As String  ' cut string in 3 parts : text before existing parameter, existing parameter, text after existing parameter
                     ' The kept tail starts at the line break that follows the parameter, so the
                     ' break survives. For example, in "a=1", newline, "vol=5", newline, "b=2",
                     ' replacing vol keeps "a=1" plus newline before it and newline plus "b=2"
                     ' after it.
                     If InStr(postmark + 1, findin, vbCrLf) Then
-                        textsnd = Mid(findin, InStr(postmark + 1, findin, vbCrLf))
+                        textafter = Mid(findin, InStr(postmark + 1, findin, vbCrLf))
                     Else
                         ' No line break after the parameter means its value runs to the end of the
                         ' file.
-                        textsnd = ""
+                        textafter = ""
                     End If
 
 
                     If postmark = 1 Then
-                        Textpre = ""
+                        textbefore = ""
                     Else
-                        Textpre = Mid(findin, 1, postmark - 1)
+                        textbefore = Mid(findin, 1, postmark - 1)
                     End If
-                    File.WriteAllText(filename, Textpre & parameter & "=" & value & textsnd) ' recompose file
+                    File.WriteAllText(filename, textbefore & parameter & "=" & value & textafter) ' recompose file
                 End If
             Else ' file not found, create new ini file with chosen parameter and value
                 File.WriteAllText(filename, parameter & "=" & value)
@@ -67,12 +67,12 @@ Partial Public Class Main
                 oldline.Add(existingline)
             Next
 
-            Dim durationner As New videoexplorer ' instanciate a new extended length detector class
+            Dim lengthfinder As New videoexplorer ' instanciate a new extended length detector class
 
             videoexplorerinprogress = True
             For Each newfile As String In OpenFileDialog1.FileNames ' do it for each selected file
 
-                addfile(newfile, durationner)
+                addfile(newfile, lengthfinder)
             Next
 
             For Each existingline As ListViewItem In ListView1.Items ' select newly added files for further modifications
@@ -80,7 +80,7 @@ Partial Public Class Main
             Next
 
             ' Shown only after every file is queued, so it receives the whole list.
-            durationner.Show() ' show look for duration window
+            lengthfinder.Show() ' show look for duration window
 
             BringToFront()
             actualizegroups()
@@ -88,7 +88,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Public Sub addfile(newfile As String, durationner As videoexplorer, imageindex As Integer, group As String, name As String, length As Double, startat As Double, fadein As Double, endat As Double, fadeout As Double, cues As Object, loopit As Boolean, volume As Integer, comment As String)
+    Public Sub addfile(newfile As String, lengthfinder As videoexplorer, imageindex As Integer, group As String, name As String, length As Double, startat As Double, fadein As Double, endat As Double, fadeout As Double, cues As Object, loopit As Boolean, volume As Integer, comment As String)
 
         ' An empty path adds nothing and shows no message.
         If newfile <> "" Then
@@ -178,18 +178,18 @@ Partial Public Class Main
 
             If length = -1 Then
                 ' add file processed to the length detection file list
-                If Not durationner Is Nothing Then
-                    durationner.videotolook.Add(newfile)
+                If Not lengthfinder Is Nothing Then
+                    lengthfinder.videotolook.Add(newfile)
                 End If
 
             End If
 
         End If
     End Sub
-    Public Sub addfile(newfile As String, durationner As videoexplorer)
+    Public Sub addfile(newfile As String, lengthfinder As videoexplorer)
         ' Defaults are image 0, group "Default", name taken from the file, unknown length and end,
         ' start 0, no fades, no cues, no loop and volume 100.
-        addfile(newfile, durationner, 0, "Default", "", -1, 0, 0, -1, 0, New Object(,) {{-1}, {0}, {""}}, False, 100, "")
+        addfile(newfile, lengthfinder, 0, "Default", "", -1, 0, 0, -1, 0, New Object(,) {{-1}, {0}, {""}}, False, 100, "")
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click ' live / edit mode
@@ -303,12 +303,12 @@ Partial Public Class Main
         openeditor()
     End Sub
     Public Sub openeditor()
-        For Each tempfile As ListViewItem In ListView1.SelectedItems
+        For Each selectedline As ListViewItem In ListView1.SelectedItems
             ' call modification winodw
             Dim editingwindow As New lineeditor
             ' One editor window per selected row, identified by row index. Each one inherits
             ' TopMost so it stays above the main window.
-            editingwindow.linetoedit = tempfile.Index
+            editingwindow.linetoedit = selectedline.Index
             editingwindow.TopMost = TopMost
             editingwindow.Show()
         Next
@@ -517,7 +517,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click, Button6.Click, Button7.Click, Button8.Click
+    Private Sub CueButton_Click(sender As Object, e As EventArgs) Handles Button5.Click, Button6.Click, Button7.Click, Button8.Click
         ' The four cue buttons share this handler, and each button's Tag holds the cue number to
         ' go to.
         Dim selec As Integer = sender.Tag

@@ -85,20 +85,20 @@ Partial Public Class Main
                 End If
 
                 'Actualize of the cue buttons colors
-                Dim cues() As Button = {Button5, Button6, Button7, Button8}
+                Dim cuebuttons() As Button = {Button5, Button6, Button7, Button8}
                 Dim i As Integer
                 For i = 0 To 3
                     ' The Tag array may have fewer than four cue columns; AndAlso avoids reading
                     ' past UBound.
                     If i <= UBound(playedline.SubItems(5).Tag, 2) AndAlso playedline.SubItems(5).Tag(0, i) <> -1 Then
-                        cues(i).Enabled = True
+                        cuebuttons(i).Enabled = True
                         ' An empty label falls back to a 1-based name, e.g. i = 0 shows "Cue #1".
-                        cues(i).Text = IIf(playedline.SubItems(5).Tag(2, i) <> "", playedline.SubItems(5).Tag(2, i), "Cue #" & i + 1)
-                        cues(i).ForeColor = Color.FromArgb(playedline.SubItems(5).Tag(1, i))
+                        cuebuttons(i).Text = IIf(playedline.SubItems(5).Tag(2, i) <> "", playedline.SubItems(5).Tag(2, i), "Cue #" & i + 1)
+                        cuebuttons(i).ForeColor = Color.FromArgb(playedline.SubItems(5).Tag(1, i))
                     Else
-                        cues(i).Enabled = False
-                        cues(i).Text = "Cue"
-                        cues(i).ForeColor = Color.White
+                        cuebuttons(i).Enabled = False
+                        cuebuttons(i).Text = "Cue"
+                        cuebuttons(i).ForeColor = Color.White
                     End If
                 Next
 
@@ -283,7 +283,7 @@ Partial Public Class Main
                 Dim button As New ToolStripMenuItem
                 button.Text = group.Header
                 GroupToolStripMenuItem.DropDownItems.Add(button)
-                AddHandler button.Click, AddressOf assignatetogroup
+                AddHandler button.Click, AddressOf assigntogroup
 
 
                 'Here, we add a check to the button of the group if a selected
@@ -427,19 +427,19 @@ Partial Public Class Main
     Public Sub cleargroup()
         'remove the selected items from their group ...
         'aka put them in the group of the line before
-        Dim answer As String = ""
+        Dim previousgroup As String = ""
         ' The first line has no line above it, so it falls into the "" group.
         If ListView1.SelectedItems(0).Index > 0 Then
-            answer = ListView1.Items(ListView1.SelectedIndices(0) - 1).Tag
+            previousgroup = ListView1.Items(ListView1.SelectedIndices(0) - 1).Tag
         End If
 
         For Each element As ListViewItem In ListView1.SelectedItems
-            element.Tag = answer
+            element.Tag = previousgroup
         Next
         actualizegroups()
     End Sub
 
-    Public Sub assignatetogroup(sender As Object, e As EventArgs)
+    Public Sub assigntogroup(sender As Object, e As EventArgs)
         'assign the selected items to the group named by the sender
         Dim newselitems As New List(Of ListViewItem)
         For Each element As ListViewItem In ListView1.SelectedItems
@@ -488,7 +488,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Handles MouseUp, so seeking happens once when the thumb is released.
     ''' </summary>
-    Private Sub TrackBar2_Scroll(sender As Object, e As MouseEventArgs) Handles TrackBar2.MouseUp
+    Private Sub TrackBar2_MouseUp(sender As Object, e As MouseEventArgs) Handles TrackBar2.MouseUp
         'Scroll the position bar
         AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = TrackBar2.Value / 10 + playedline.SubItems(3).Tag(0)
         editingposition = False

@@ -15,13 +15,13 @@ Public Class videoexplorer
             Dim totaltime As Double = AxWindowsMediaPlayer1.currentMedia.duration
 
 
-            For Each aa As ListViewItem In Main.ListView1.Items
+            For Each line As ListViewItem In Main.ListView1.Items
                 ' Every row whose tag matches the path is updated, including duplicates.
-                If aa.SubItems(1).Tag = videotolook(0) Then
-                    aa.SubItems(2).Text = Main.secondstohms(totaltime, True)
-                    aa.SubItems(2).Tag = totaltime
-                    aa.SubItems(4).Text = Main.secondstohms(totaltime, True)
-                    aa.SubItems(4).Tag = New Double() {totaltime, Nothing}
+                If line.SubItems(1).Tag = videotolook(0) Then
+                    line.SubItems(2).Text = Main.secondstohms(totaltime, True)
+                    line.SubItems(2).Tag = totaltime
+                    line.SubItems(4).Text = Main.secondstohms(totaltime, True)
+                    line.SubItems(4).Tag = New Double() {totaltime, Nothing}
                 End If
             Next
 
