@@ -10,7 +10,7 @@ Partial Public Class Main
     ''' </summary>
     Public Sub savetofile(filename) 'fonction générale de sauvegarde de projet
         If videoexplorerinprogress = True Then
-            MsgBox("Unable to save while looking for clip lengths. Please wait.", 16)
+            MsgBox("Unable to save while looking for clip lengths. Please wait.", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
@@ -53,13 +53,13 @@ Partial Public Class Main
     End Sub
 
     Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click
-        If SaveFileDialog1.ShowDialog <> vbCancel Then
+        If SaveFileDialog1.ShowDialog <> DialogResult.Cancel Then
             savetofile(SaveFileDialog1.FileName)
         End If
     End Sub
 
     Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
-        If OpenFileDialog2.ShowDialog <> vbCancel Then
+        If OpenFileDialog2.ShowDialog <> DialogResult.Cancel Then
             openfile(OpenFileDialog2.FileName)
         End If
     End Sub
@@ -68,7 +68,7 @@ Partial Public Class Main
         ' Opening clears the list, which would collide with the clip-length lookup still filling
         ' it.
         If videoexplorerinprogress = True Then
-            MsgBox("Unable to open while looking for clip lengths. Please wait.", 16)
+            MsgBox("Unable to open while looking for clip lengths. Please wait.", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
@@ -183,15 +183,14 @@ Partial Public Class Main
             ' This is a plain string comparison, so any text that differs from the stored version,
             ' older or newer, is offered as an update.
             If texte <> My.Settings.version Then
-                ' Style 68 is Yes/No with the information icon, and 6 is the Yes answer.
-                If (MsgBox("There's a new version published : " + texte + ". Your version is : " + My.Settings.version + "." + vbCrLf + "Would you like to download it ?", 68) = 6) Then
+                If (MsgBox("There's a new version published : " + texte + ". Your version is : " + My.Settings.version + "." + vbCrLf + "Would you like to download it ?", MsgBoxStyle.YesNo + MsgBoxStyle.Information) = MsgBoxResult.Yes) Then
                     openinbrowser("https://projects.vendor.example/deprecated/AAP/AdvancedAudioPlayer.zip")
                 End If
             Else
-                MsgBox("AdvancecAudioPlayer is up to date.", 64) 'if already up to date
+                MsgBox("AdvancecAudioPlayer is up to date.", MsgBoxStyle.Information) 'if already up to date
             End If
         Catch ex As Exception
-            MsgBox("No Internet Connection.", 64)
+            MsgBox("No Internet Connection.", MsgBoxStyle.Information)
         End Try
     End Sub
 

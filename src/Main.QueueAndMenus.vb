@@ -17,10 +17,9 @@ Partial Public Class Main
     Private Sub AxWindowsMediaPlayer1_PlayStateChange(sender As Object, e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) _
         Handles AxWindowsMediaPlayer1.PlayStateChange
 
-        ' State 1 is stopped and 2 is paused. When either ends a clip in playlist mode, the next
-        ' line loads.
+        ' When stopping or pausing ends a clip in playlist mode, the next line loads.
         If PlaylistModeToolStripMenuItem.Checked And
-            (e.newState = 1 Or (e.newState = 2 And PlaylistModeIfPauseToolStripMenuItem.Checked)) Then
+            (e.newState = WMPPlayState.wmppsStopped Or (e.newState = WMPPlayState.wmppsPaused And PlaylistModeIfPauseToolStripMenuItem.Checked)) Then
 
             'Continuous play mode
             'Not done when preloading

@@ -9,8 +9,8 @@ Public Class videoexplorer
     End Sub
 
     Private Sub AxWindowsMediaPlayer1_PlayStateChange(sender As Object, e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles AxWindowsMediaPlayer1.PlayStateChange
-        ' State 3 is Playing, the point at which the media duration is read.
-        If e.newState = 3 Then
+        ' Playing is the point at which the media duration is read.
+        If e.newState = WMPLib.WMPPlayState.wmppsPlaying Then
             Dim totaltimestring As String = AxWindowsMediaPlayer1.currentMedia.durationString
             Dim totaltime As Double = AxWindowsMediaPlayer1.currentMedia.duration
 
@@ -44,7 +44,7 @@ Public Class videoexplorer
     Private Sub AxWindowsMediaPlayer1_MediaError(sender As Object, e As AxWMPLib._WMPOCXEvents_MediaErrorEvent) Handles AxWindowsMediaPlayer1.MediaError
         ' A file that cannot be played never reaches Playing. It is taken as played with no length,
         ' so the queue goes on to the next file.
-        AxWindowsMediaPlayer1_PlayStateChange(sender, New AxWMPLib._WMPOCXEvents_PlayStateChangeEvent(3))
+        AxWindowsMediaPlayer1_PlayStateChange(sender, New AxWMPLib._WMPOCXEvents_PlayStateChangeEvent(WMPLib.WMPPlayState.wmppsPlaying))
     End Sub
 
     Private Sub delayplay_Tick(sender As Object, e As EventArgs) Handles delayplay.Tick
