@@ -520,8 +520,7 @@ Partial Public Class Main
     Private Sub CueButton_Click(sender As Object, e As EventArgs) Handles Button5.Click, Button6.Click, Button7.Click, Button8.Click
         ' The four cue buttons share this handler, and each button's Tag holds the cue number to
         ' go to.
-        Dim selec As Integer = sender.Tag
-        gotocue(selec)
+        gotocue(sender.Tag)
     End Sub
 
 End Class

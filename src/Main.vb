@@ -111,12 +111,12 @@ Partial Public Class Main
     Public Function readparameters(ByVal inputparam As String, ByVal filename As String, Optional ByVal defaultvalue As String = "") As String
         Try
             For Each line In System.IO.File.ReadAllLines(filename)
-                If line.ToString.Split("=")(0) = inputparam Then
+                If line.Split("=")(0) = inputparam Then
                     ' The value is everything after the first "=", so "title=a=b" yields "a=b".
                     ' "&newln&" is turned back into a line break, which lets a multi-line value
                     ' sit on one line. A line with no "=" that equals the key returns the whole
                     ' line, because InStr gives 0 and Mid then starts at the first character.
-                    Return Mid(line.ToString, InStr(line.ToString, "=", CompareMethod.Text) + 1).Replace("&newln&", vbNewLine)
+                    Return Mid(line, InStr(line, "=", CompareMethod.Text) + 1).Replace("&newln&", vbNewLine)
                 End If
             Next
             ' Reached when no line matches, including for an empty file.
@@ -133,7 +133,7 @@ Partial Public Class Main
     Public Function parameterexists(ByVal inputparam As String, ByVal filename As String)
         Try
             For Each line In System.IO.File.ReadAllLines(filename)
-                If line.ToString.Split("=")(0) = inputparam Then
+                If line.Split("=")(0) = inputparam Then
                     Return True
                 End If
             Next

@@ -11,7 +11,6 @@ Public Class videoexplorer
     Private Sub AxWindowsMediaPlayer1_PlayStateChange(sender As Object, e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles AxWindowsMediaPlayer1.PlayStateChange
         ' Playing is the point at which the media duration is read.
         If e.newState = WMPLib.WMPPlayState.wmppsPlaying Then
-            Dim totaltimestring As String = AxWindowsMediaPlayer1.currentMedia.durationString
             Dim totaltime As Double = AxWindowsMediaPlayer1.currentMedia.duration
 
 

@@ -49,12 +49,6 @@ Namespace AxWMPLib
         Public Sub New(duration As Double)
             Me.duration = duration
         End Sub
-
-        Public ReadOnly Property durationString As String
-            Get
-                Return TimeSpan.FromSeconds(Math.Round(duration)).ToString("mm\:ss")
-            End Get
-        End Property
     End Class
 
     Public Class PlayerControls
