@@ -1,10 +1,7 @@
-Imports System.Threading
 Imports System.IO
-Imports AxWMPLib
 
 
 Partial Public Class Main
-    Inherits System.Windows.Forms.Form
 
 
     Public Sub saveparameters(parameter As String, value As String, filename As String)

@@ -1,8 +1,5 @@
 Imports System.IO
 Partial Public Class Main
-    Inherits System.Windows.Forms.Form
-
-    'Requise par le Concepteur Windows Form
 
     ''' <summary>
     ''' Refused while the clip-length lookup runs, since the list is still being filled and would be

@@ -1,7 +1,6 @@
 Imports WMPLib
 
 Partial Public Class Main
-    Inherits System.Windows.Forms.Form
 
     Private Const defaultfilepath As String = "Untitled.aap" 'default path of a file not opened or saved
 

@@ -1,5 +1,4 @@
 Partial Public Class Main
-    Inherits System.Windows.Forms.Form
 
     Private Delegate Sub LoadStartupProject()
 
