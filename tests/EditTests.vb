@@ -1,7 +1,7 @@
 Imports System.IO
 Imports AdvancedAudioPlayer
 
-' Jobs 9 and 16-19: line editor, item menu, view, playlist and playback options.
+' Line editor, item menu, view, playlist and playback options.
 <Collection("program")>
 Public Class EditTests
     <Fact>

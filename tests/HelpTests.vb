@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Job 20 and the rules the jobs rest on.
+' Help menu, project file parameters and time display.
 <Collection("program")>
 Public Class HelpTests
     <Fact>

@@ -1,7 +1,7 @@
 Imports AdvancedAudioPlayer
 Imports WMPLib
 
-' Jobs 8 and 10-15: modes, transport, live display, next row, cues, position bar, master volume.
+' Modes, transport, live display, next row, cues, position bar, master volume.
 <Collection("program")>
 Public Class PlaybackTests
     <Fact>

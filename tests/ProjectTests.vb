@@ -1,7 +1,7 @@
 Imports System.IO
 Imports AdvancedAudioPlayer
 
-' Jobs 1-7: start, import, remove, save, open, new, closing.
+' Start, import, remove, save, open, new, closing.
 <Collection("program")>
 Public Class ProjectTests
     Private Const title As String = "Advanced Audio Player - "
