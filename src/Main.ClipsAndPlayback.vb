@@ -438,8 +438,9 @@ Partial Public Class Main
                 If stopasked <> -1 Then
                     ' The stop fade is linear over one second of media position. For example, 0.3
                     ' s after the stop was asked the gain is multiplied by 0.7; once a full second
-                    ' has passed, playback stops and the request is cleared.
-                    If AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - stopasked < 1 Then
+                    ' has passed, or once the position is back before it (a loop), playback stops
+                    ' and the request is cleared.
+                    If AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - stopasked < 1 And AxWindowsMediaPlayer1.Ctlcontrols.currentPosition >= stopasked Then
                         ' continue fadeout.
                         applyfade = applyfade * (1 - (AxWindowsMediaPlayer1.Ctlcontrols.currentPosition - stopasked))
                         newstate = "Stopping..."

@@ -16,6 +16,9 @@ Partial Public Class Main
     Private Sub AxWindowsMediaPlayer1_PlayStateChange(sender As Object, e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) _
         Handles AxWindowsMediaPlayer1.PlayStateChange
 
+        ' A stop fade is over once its clip stops, whatever stops it, or another clip loads.
+        If e.newState = WMPPlayState.wmppsStopped Or e.newState = WMPPlayState.wmppsTransitioning Then stopasked = -1
+
         ' When stopping or pausing ends a clip in playlist mode, the next line loads.
         If PlaylistModeToolStripMenuItem.Checked And
             (e.newState = WMPPlayState.wmppsStopped Or (e.newState = WMPPlayState.wmppsPaused And PlaylistModeIfPauseToolStripMenuItem.Checked)) Then

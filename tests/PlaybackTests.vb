@@ -48,6 +48,18 @@ Public Class PlaybackTests
                Assert.Equal("Stopping...", form.Label14.Text)
                Assert.InRange(Player.settings.volume, 1, 90)
                WaitFor(Function() Player.playState = WMPPlayState.wmppsStopped)
+               ' A loop back to the start within that second ends the fade too.
+               Row(0).SubItems(4).Tag = {4.0, 0.0} : Row(0).SubItems(6).Text = "True"
+               form.Button1.PerformClick() : WaitFor(AddressOf Playing)
+               Player.Ctlcontrols.currentPosition = 3.6 : form.Button3.PerformClick()
+               WaitFor(Function() Player.playState = WMPPlayState.wmppsStopped)
+               ' So does a row the player ends by itself (its end point lies past the file's end):
+               ' the next row played is not faded.
+               Row(1).SubItems(4).Tag = {9.0, 0.0} : form.nextfile(True, Row(1)) : WaitFor(AddressOf Playing)
+               Player.Ctlcontrols.currentPosition = 4.6 : form.Button3.PerformClick()
+               WaitFor(Function() Player.playState = WMPPlayState.wmppsStopped)
+               form.nextfile(True, Row(0)) : WaitFor(AddressOf Playing) : Wait(1200)
+               Assert.Equal({"Playing", "True"}, {form.Label14.Text, Playing.ToString})
            End Sub)
     End Sub
 
