@@ -24,7 +24,7 @@ Public Class PlaybackTests
 
     <Fact>
     Public Sub PlayPauseStopAndTheirKeys()
-        Fresh(5, 5)
+        Fresh(5, 5, 5)
         Ui(Sub()
                Dim key = Sub(k As Keys) Raise(form, "OnKeyDown", New KeyEventArgs(k))
                form.Button1.PerformClick()
@@ -58,7 +58,7 @@ Public Class PlaybackTests
                Row(1).SubItems(4).Tag = {9.0, 0.0} : form.nextfile(True, Row(1)) : WaitFor(AddressOf Playing)
                Player.Ctlcontrols.currentPosition = 4.6 : form.Button3.PerformClick()
                WaitFor(Function() Player.playState = WMPPlayState.wmppsStopped)
-               form.nextfile(True, Row(0)) : WaitFor(AddressOf Playing) : Wait(1200)
+               form.nextfile(True, Row(2)) : WaitFor(AddressOf Playing) : Wait(1200)
                Assert.Equal({"Playing", "True"}, {form.Label14.Text, Playing.ToString})
            End Sub)
     End Sub
